@@ -107,7 +107,6 @@ Partial Class MessageFrm
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.Name = "MessageFrm"
-        Me.ShowIcon = False
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.Text = "MessageFrm"

@@ -26,7 +26,7 @@ Public Class MyDesCompany
         End If
         Dim sVal As String
         Try
-            sVal = Decrypt(pToDecrypt, "")
+            sVal = Decrypt(pToDecrypt, "<KEY_C1>")
         Catch ex As Exception
             sVal = ""
         End Try

@@ -27,7 +27,7 @@ Public Class MyDesPass
         End If
         Dim sVal As String
         Try
-            sVal = Decrypt(pToDecrypt, "")
+            sVal = Decrypt(pToDecrypt, "<KEY_P1>")
         Catch
             sVal = ""
         End Try

@@ -26,7 +26,7 @@ Public Class MyDesStore
         End If
         Dim sVal As String
         Try
-            sVal = Decrypt(pToDecrypt, "")
+            sVal = Decrypt(pToDecrypt, "<KEY_S1>")
         Catch
             sVal = ""
         End Try

@@ -1,0 +1,3 @@
+Public Class ConnFrm
+
+End Class

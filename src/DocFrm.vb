@@ -1,0 +1,3 @@
+Public Class DocFrm
+
+End Class
