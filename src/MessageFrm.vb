@@ -6,8 +6,11 @@ Public Class MessageFrm
 
     Private TimeCnt As Long = 0
 
+    Private FullSize As Size
+
     Private Sub MessageFrm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Control.CheckForIllegalCrossThreadCalls = False
+        FullSize = Me.Size
         Me.Size = New Size(1, 1)
         Timer1.Start()
     End Sub
@@ -61,9 +64,9 @@ Public Class MessageFrm
         Me.Visible = True
         Dim tmpHeight As Integer = 10
         While (tmpHeight <= 110)
-            Me.Size = New Size(315, tmpHeight)
+            Me.Size = New Size(FullSize.Width, tmpHeight * FullSize.Height / 110)
             Application.DoEvents()
-            Me.Location = New Point(My.Computer.Screen.WorkingArea.Width - 315 - 2, My.Computer.Screen.WorkingArea.Height - tmpHeight - 2)
+            Me.Location = New Point(My.Computer.Screen.WorkingArea.Width - Me.Width - 2, My.Computer.Screen.WorkingArea.Height - Me.Height - 2)
             Application.DoEvents()
             tmpHeight = tmpHeight + 10
         End While

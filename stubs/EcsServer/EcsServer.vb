@@ -1,6 +1,7 @@
 ' Stand-in for the ECS server, which can't be had here: a small HttpListener program that answers the
-' pages EcsClient asks for under /ecs/pages/. Its company, departments, employees and session timeout
-' come from a plain text data file read at start (see ecs-data.txt); the password is checked for real.
+' pages EcsClient asks for under /ecs/pages/. Its company, departments, employees, session timeout and
+' messages come from a plain text data file read at start (see ecs-data.txt); the password is checked for
+' real, and which messages are read lives in its memory while it runs.
 Public Class EcsServer
     Private ReadOnly listener As New HttpListener
     Private company() As String = {"", ""}
@@ -8,6 +9,7 @@ Public Class EcsServer
     Private ReadOnly depts As New List(Of String())
     Private ReadOnly emps As New List(Of String())
     Private ReadOnly sessions As New Dictionary(Of String, String)
+    Private ReadOnly unread As New List(Of String())
 
     Public Sub New(ByVal dataFile As String, ByVal port As Integer)
         For Each line As String In File.ReadAllLines(dataFile, Encoding.UTF8)
@@ -18,6 +20,7 @@ Public Class EcsServer
                 Case "timeout" : timeout = f(1)
                 Case "dept" : depts.Add(f)
                 Case "emp" : emps.Add(f)
+                Case "msg" : unread.Add(f)
             End Select
         Next
         listener.Prefixes.Add("http://+:" & port & "/")
@@ -66,6 +69,17 @@ Public Class EcsServer
                 Return Lines(emps.FindAll(Function(e) e(3) = q("deptId")))
             Case "/ecs/pages/Login.jsp"
                 Return Login(q("DeptId"), q("EmpId"), q("Password"))
+            Case "/ecs/pages/GetMyMessage.jsp"
+                Dim mine As List(Of String()) = unread.FindAll(Function(m) m(2) = q("id"))
+                If mine.Count = 0 Then Return ""
+                Return String.Join("-_-", {mine(0)(1), mine(0)(3), mine(0)(4), If(mine.Count > 1, "1", "0")})
+            Case "/ecs/pages/UpdateMyMessage.jsp"
+                unread.RemoveAll(Function(m) m(1) = q("msgId") OrElse m(2) = q("empId"))
+                Return ""
+            Case "/ecs/pages/SysExit.jsp"
+                sessions.Remove(q("EmpId"))
+                Console.WriteLine("session ended: EmpId=" & q("EmpId") & " DeptId=" & q("DeptId") & " LocalIp=" & q("LocalIp") & " PcNm=" & q("PcNm"))
+                Return ""
         End Select
         Return Nothing
     End Function
