@@ -14,6 +14,7 @@ if [ -n "$need" ]; then
   DEBIAN_FRONTEND=noninteractive $sudo apt-get install -y -qq $need
 fi
 dotnet build tests/EcsClient.Tests
+export ALSA_CONFIG_PATH=/usr/share/alsa/alsa.conf:$PWD/stubs/asound.conf
 status=0
 xvfb-run -a -s "-screen 0 1280x800x24" dotnet test --no-build tests/EcsClient.Tests > test.log 2>&1 || status=$?
 grep -v -e "BadMatch" -e "^X11 Error" -e "^  \(Request\|Resource ID\|Serial\|Hwnd\|Control\):" -e "^ *$" test.log || true

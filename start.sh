@@ -4,6 +4,7 @@
 set -euo pipefail
 data=$(realpath "${1:-$(dirname "$0")/stubs/EcsServer/ecs-data.txt}")
 cd "$(dirname "$0")"
+[ -e /dev/snd ] || export ALSA_CONFIG_PATH=/usr/share/alsa/alsa.conf:$PWD/stubs/asound.conf
 dotnet build -v q stubs/EcsServer && dotnet build -v q src
 mono stubs/EcsServer/bin/Debug/net48/EcsServer.exe "$data" &
 trap 'kill $!' EXIT

@@ -1,7 +1,8 @@
 ' Stand-in for the ECS server, which can't be had here: a small HttpListener program that answers the
 ' pages EcsClient asks for under /ecs/pages/. Its company, departments, employees, session timeout and
 ' messages come from a plain text data file read at start (see ecs-data.txt); the password is checked for
-' real, and which messages are read lives in its memory while it runs.
+' real, and which messages are read lives in its memory while it runs. Other paths are plain files from
+' the folder "files" beside the data file.
 Public Class EcsServer
     Private ReadOnly listener As New HttpListener
     Private company() As String = {"", ""}
@@ -10,6 +11,7 @@ Public Class EcsServer
     Private ReadOnly emps As New List(Of String())
     Private ReadOnly sessions As New Dictionary(Of String, String)
     Private ReadOnly unread As New List(Of String())
+    Private ReadOnly filesDir As String
 
     Public Sub New(ByVal dataFile As String, ByVal port As Integer)
         For Each line As String In File.ReadAllLines(dataFile, Encoding.UTF8)
@@ -23,6 +25,7 @@ Public Class EcsServer
                 Case "msg" : unread.Add(f)
             End Select
         Next
+        filesDir = Path.Combine(Path.GetDirectoryName(Path.GetFullPath(dataFile)), "files")
         listener.Prefixes.Add("http://+:" & port & "/")
     End Sub
 
@@ -49,10 +52,17 @@ Public Class EcsServer
             If ctx.Request.HttpMethod = "POST" Then
                 q = HttpUtility.ParseQueryString(New StreamReader(ctx.Request.InputStream).ReadToEnd())
             End If
-            Dim reply As String = Answer(ctx.Request.Url.AbsolutePath, q)
-            If reply Is Nothing Then ctx.Response.StatusCode = 404 : reply = "Not Found"
-            Dim body() As Byte = New UTF8Encoding(False).GetBytes(reply)
-            ctx.Response.ContentType = "text/plain; charset=utf-8"
+            Dim page As String = ctx.Request.Url.AbsolutePath
+            Dim reply As String = Answer(page, q)
+            Dim file As String = Path.Combine(filesDir, Uri.UnescapeDataString(page).TrimStart("/"c))
+            Dim body() As Byte
+            If reply Is Nothing AndAlso IO.File.Exists(file) Then
+                body = IO.File.ReadAllBytes(file)
+            Else
+                If reply Is Nothing Then ctx.Response.StatusCode = 404 : reply = "Not Found"
+                body = New UTF8Encoding(False).GetBytes(reply)
+                ctx.Response.ContentType = "text/plain; charset=utf-8"
+            End If
             ctx.Response.OutputStream.Write(body, 0, body.Length)
             ctx.Response.Close()
         End While

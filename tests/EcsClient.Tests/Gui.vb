@@ -94,3 +94,16 @@ Module Gui
         Application.DoEvents()
     End Sub
 End Module
+
+''' <summary>A test that drives the program's forms against the stand-in, and closes them after.</summary>
+Public MustInherit Class GuiTest
+    Implements IDisposable
+
+    Public Sub New()
+        UseServer()
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        CloseAll()
+    End Sub
+End Class

@@ -1,13 +1,5 @@
 Public Class MessageTests
-    Implements IDisposable
-
-    Public Sub New()
-        UseServer()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        CloseAll()
-    End Sub
+    Inherits GuiTest
 
     ''' <summary>Logs in and lets MessageFrm ask the server every second instead of every minute.</summary>
     Private Function LogInWithFastMessages(ByVal empNm As String, ByVal password As String) As MessageFrm

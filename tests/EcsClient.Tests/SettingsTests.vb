@@ -1,13 +1,5 @@
 Public Class SettingsTests
-    Implements IDisposable
-
-    Public Sub New()
-        UseServer()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        CloseAll()
-    End Sub
+    Inherits GuiTest
 
     <Fact>
     Public Sub ServerAddressIsSavedToSysIniAndReadBackAtTheNextStart()
