@@ -35,14 +35,15 @@ Public Class LoginTests
     End Sub
 
     <Fact>
-    Public Sub NoServerSaysSoAndListsStayEmpty()
-        WriteEcsSetting("SYS", "SYS_PORT", "1")
+    Public Sub LoginWithoutTheServerSaysItCannotBeReached()
         Dim f As login = StartLogin()
-        Assert.Equal(0, f.ComboDept.Items.Count)
+        ECS_BASE_URL = "http://localhost:1/ecs/"
         Using boxes As New MessageBoxes
-            f.ButtonLogin.PerformClick()
+            LogIn(f, "销售部", "张三", "123456")
             Assert.True(WaitFor(Function() boxes.Count > 0))
-            Assert.Equal("请选择员工。", boxes(0))
+            Assert.Equal("无法连接服务器，请检查服务器地址。", boxes(0))
         End Using
+        Assert.True(f.Visible)
+        Assert.False(Forms.MainFrm.Visible)
     End Sub
 End Class
