@@ -5,7 +5,7 @@
 ' the folder "files" beside the data file.
 Public Class EcsServer
     Private ReadOnly listener As New HttpListener
-    Private company() As String = {"", ""}
+    Private company() As String = {"company", "", ""}
     Private timeout As String = "1440"
     Private ReadOnly depts As New List(Of String())
     Private ReadOnly emps As New List(Of String())
@@ -34,10 +34,6 @@ Public Class EcsServer
         Dim t As New Thread(AddressOf Serve)
         t.IsBackground = True
         t.Start()
-    End Sub
-
-    Public Sub [Stop]()
-        listener.Close()
     End Sub
 
     Private Sub Serve()
