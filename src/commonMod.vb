@@ -344,13 +344,13 @@ Module CommonMod
             httpReq.Method = "GET"
             httpResp = httpReq.GetResponse
             reader = New BinaryReader(httpResp.GetResponseStream)
-            ' FileMode.Create replaces any existing file. A request that fails before this line
-            ' leaves the old file untouched.
+            Dim body As New MemoryStream()
+            reader.BaseStream.CopyTo(body)
+            ' FileMode.Create replaces any existing file only once the whole body has arrived, so a
+            ' request that fails leaves the old file untouched.
             fs = New FileStream(filePath, FileMode.Create)
             bw = New BinaryWriter(fs)
-            ' At most 5,000,000 bytes are copied, so a longer body is cut off at that point and
-            ' the call still returns True.
-            bw.Write(reader.ReadBytes(5000000))
+            bw.Write(body.ToArray())
 
             Return True
         Catch ex As Exception

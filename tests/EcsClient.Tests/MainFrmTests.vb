@@ -57,7 +57,7 @@ Public Class MainFrmTests
     Public Sub DownloadCopiesTheServersFileByteForByteAndAMissingOneFails()
         Dim served As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "files", "ecs", "upload", "t.bin")
         Directory.CreateDirectory(Path.GetDirectoryName(served))
-        Dim bytes(70000) As Byte
+        Dim bytes(5000000) As Byte
         Dim random As New Random(7)
         random.NextBytes(bytes)
         File.WriteAllBytes(served, bytes)
