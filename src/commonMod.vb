@@ -464,18 +464,16 @@ Module CommonMod
             Case 16
                 ' Bytes 4 through 11 are the middle 8 of the 16 hash bytes.
                 For i = 4 To 11 '0开始
-                    ' Hex does not pad, so byte 0x0A becomes "a" rather than "0a". The result can
-                    ' be shorter than 16 or 32 characters.
-                    sTmp = sTmp & Hex(objByte(i)).ToLower
+                    sTmp = sTmp & objByte(i).ToString("x2")
                 Next
             Case 32
                 For i = 0 To 15
-                    sTmp = sTmp & Hex(objByte(i)).ToLower
+                    sTmp = sTmp & objByte(i).ToString("x2")
                 Next
             ' An MD5 hash is always 16 bytes, so any other Code gives the same text as 32.
             Case Else
                 For i = 0 To objByte.Length - 1
-                    sTmp = sTmp & Hex(objByte(i)).ToLower
+                    sTmp = sTmp & objByte(i).ToString("x2")
                 Next
         End Select
 
@@ -505,15 +503,15 @@ Module CommonMod
         Select Case Code
             Case 16
                 For i = 4 To 11 '0开始
-                    sTmp = sTmp & Hex(objByte(i)).ToLower
+                    sTmp = sTmp & objByte(i).ToString("x2")
                 Next
             Case 32
                 For i = 0 To 15
-                    sTmp = sTmp & Hex(objByte(i)).ToLower
+                    sTmp = sTmp & objByte(i).ToString("x2")
                 Next
             Case Else
                 For i = 0 To objByte.Length - 1
-                    sTmp = sTmp & Hex(objByte(i)).ToLower
+                    sTmp = sTmp & objByte(i).ToString("x2")
                 Next
         End Select
 

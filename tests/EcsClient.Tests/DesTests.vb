@@ -14,4 +14,11 @@ Public Class DesTests
         Assert.Equal(plain, MyDesTel.Decrypt(MyDesTel.Encrypt(plain, key), key))
         Assert.Equal("13800138000", MyDesTelNew.DecryptTel(MyDesTelNew.EncryptTel("13800138000", "10001"), "10001"))
     End Sub
+
+    <Fact>
+    Public Sub MD5GivesTheStandardHexWithItsLeadingZeros()
+        Assert.Equal("0cc175b9c0f1b6a831c399e269772661", MD5("a", 32))
+        Assert.Equal("8f00b204e9800998", MD5("", 16))
+        Assert.Equal("06d49632c9dc9bcb62aeaef99612ba6b", MD5X("1", 32))
+    End Sub
 End Class
