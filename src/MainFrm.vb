@@ -152,7 +152,7 @@ Imports System.ComponentModel
 
             If cnt > TIME_PAGE_WAIT_CNT Then
                 Try
-                    Me.hiddenWaitingPage()
+                    Me.BeginInvoke(New MethodInvoker(AddressOf Me.hiddenWaitingPage))
                 Catch
 
                 End Try

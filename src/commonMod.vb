@@ -255,12 +255,10 @@ Module CommonMod
         Dim reader As StreamReader = Nothing
         Dim respHTML As String
 
-
-        ' Only the text between the first and second "?" becomes the form body, so "a.jsp?x=1?y"
-        ' posts "x=1". This runs outside the Try, so a URL with no "?" throws to the caller
-        ' instead of returning FATAL_ERROR.
-        Dim postByte() As Byte = Encoding.UTF8.GetBytes(divUrl(1))
         Try
+            ' Only the text between the first and second "?" becomes the form body, so "a.jsp?x=1?y"
+            ' posts "x=1". A URL with no "?" returns FATAL_ERROR.
+            Dim postByte() As Byte = Encoding.UTF8.GetBytes(divUrl(1))
             Dim uri As Uri = New Uri(baseUrl)
             httpReq = WebRequest.Create(uri)
             httpReq.Method = "POST"
@@ -271,9 +269,9 @@ Module CommonMod
 
             ' The request stream has to be written and closed before GetResponse, or the body is
             ' never sent.
-            Dim stream As Stream = httpReq.GetRequestStream
-            stream.Write(postByte, 0, postByte.Length)
-            stream.Close()
+            Using stream As Stream = httpReq.GetRequestStream
+                stream.Write(postByte, 0, postByte.Length)
+            End Using
 
             httpResp = httpReq.GetResponse
             reader = New StreamReader(httpResp.GetResponseStream, Encoding.GetEncoding("UTF-8"))
@@ -586,17 +584,20 @@ Module CommonMod
     ''' </summary>
     Public Function GetMachineId() As String
         Try
-            Dim physicalHardDrives As ManagementObjectSearcher = _
-                New ManagementObjectSearcher("select * from win32_diskdrive")
-            Dim deviceID As UInt32 = 0
-            ' This reads the drive Signature property and takes the first drive where it is
-            ' non-zero. A missing signature converts to 0 and is skipped.
-            For Each drive As ManagementObject In physicalHardDrives.Get
-                deviceID = drive("signature")
-                If deviceID > 0 Then Exit For
-            Next
-            ' "0" means no drive had a signature, while "" means the WMI query itself failed.
-            Return deviceID.ToString()
+            Using physicalHardDrives As ManagementObjectSearcher = _
+                New ManagementObjectSearcher("select * from win32_diskdrive"), drives As ManagementObjectCollection = physicalHardDrives.Get
+                Dim deviceID As UInt32 = 0
+                ' This reads the drive Signature property and takes the first drive where it is
+                ' non-zero. A missing signature converts to 0 and is skipped.
+                For Each drive As ManagementObject In drives
+                    Using drive
+                        deviceID = drive("signature")
+                    End Using
+                    If deviceID > 0 Then Exit For
+                Next
+                ' "0" means no drive had a signature, while "" means the WMI query itself failed.
+                Return deviceID.ToString()
+            End Using
         Catch ex As Exception
             Return ""
         End Try
@@ -629,12 +630,13 @@ Module CommonMod
     Public Function ReadRegeditRootKey(ByVal path As String, ByVal key As String) As String
         Dim res As String = ""
         Try
-            Dim hklm = Registry.LocalMachine.OpenSubKey(path)
-            If Not hklm Is Nothing Then
-                ' GetValue returns Nothing for a missing value, so res can be Nothing even though
-                ' it starts as "". A conversion error leaves it "".
-                res = hklm.GetValue(key)
-            End If
+            Using hklm = Registry.LocalMachine.OpenSubKey(path)
+                If Not hklm Is Nothing Then
+                    ' GetValue returns Nothing for a missing value, so res can be Nothing even though
+                    ' it starts as "". A conversion error leaves it "".
+                    res = hklm.GetValue(key)
+                End If
+            End Using
         Catch
         End Try
         Return res
