@@ -9,7 +9,6 @@ Public Class EcsServer
     Private timeout As String = "1440"
     Private ReadOnly depts As New List(Of String())
     Private ReadOnly emps As New List(Of String())
-    Private ReadOnly sessions As New Dictionary(Of String, String)
     Private ReadOnly unread As New List(Of String())
     Private ReadOnly filesDir As String
 
@@ -83,7 +82,6 @@ Public Class EcsServer
                 unread.RemoveAll(Function(m) m(1) = q("msgId") OrElse m(2) = q("empId"))
                 Return ""
             Case "/ecs/pages/SysExit.jsp"
-                sessions.Remove(q("EmpId"))
                 Console.WriteLine("session ended: EmpId=" & q("EmpId") & " DeptId=" & q("DeptId") & " LocalIp=" & q("LocalIp") & " PcNm=" & q("PcNm"))
                 Return ""
         End Select
@@ -99,10 +97,8 @@ Public Class EcsServer
         Dim emp() As String = emps.Find(Function(e) e(1) = empId AndAlso e(3) = deptId)
         If emp Is Nothing Then Return "ERR：员工不存在"
         If emp(4) <> password Then Return "ERR：密码不正确"
-        Dim sessionId As String = Guid.NewGuid().ToString("N")
-        sessions(empId) = sessionId
         Console.WriteLine("login: EmpId=" & empId & " DeptId=" & deptId)
-        Return "SessionId=" & sessionId & vbCrLf & "EmpNm=" & emp(2) & vbCrLf & "DeptNm=" & depts.Find(Function(d) d(1) = deptId)(2) _
+        Return "SessionId=" & Guid.NewGuid().ToString("N") & vbCrLf & "EmpNm=" & emp(2) & vbCrLf & "DeptNm=" & depts.Find(Function(d) d(1) = deptId)(2) _
                & vbCrLf & "Timeout=" & timeout & vbCrLf & "Etm=" & emp(5)
     End Function
 End Class
