@@ -31,17 +31,17 @@ Imports System.ComponentModel
 
     Private Declare Function InternetSetCookie Lib "wininet.dll" Alias "InternetSetCookieA" (ByVal lpszUrlName As String, ByVal lpszCookieName As String, ByVal lpszCookieData As String) As Boolean
 
-    Private Sub Form1_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+    Private Sub MainFrm_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
         login.Dispose()
         MessageFrm.Dispose()
     End Sub
 
-    Private Sub Form1_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
+    Private Sub MainFrm_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
         WebBrowser1.Width = Me.Width - 8
         WebBrowser1.Height = Me.Height - 56 - MenuStrip1.Height
     End Sub
 
-    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub MainFrm_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         PanelWaiting.Location = WebBrowser1.Location
         PanelWaiting.Size = WebBrowser1.Size
         Dim bodyHeight As Integer
@@ -53,7 +53,7 @@ Imports System.ComponentModel
         bodyWidth = WebBrowser1.Size.Width - g_Line1X - g_Line2X
         bodyHeight = WebBrowser1.Size.Height - g_TopY
         g_IndexUrl = New Uri(ECS_BASE_URL & "EcsIndex.action?MenuFlg=1&BodyWidth=" & bodyWidth & "&BodyHeight=" & bodyHeight _
-                                 & "&LocalIp=" & GetLocalIp() & "&PcNm=" & GetPcNm() & Me._me() & "&CompKey=" & g_CompanyKey & "&TimeInfo=" & _getTimeInfo())
+                                 & "&LocalIp=" & GetLocalIp() & "&PcNm=" & GetPcNm() & Me._superParam() & "&CompKey=" & g_CompanyKey & "&TimeInfo=" & _getTimeInfo())
         WebBrowser1.Navigate(g_IndexUrl)
         WebBrowser1.ObjectForScripting = Me
         BackgroundWorker1.RunWorkerAsync()
@@ -75,11 +75,11 @@ Imports System.ComponentModel
         Me.Close()
     End Sub
 
-    Public Sub setFramesWidth(ByVal g_w1 As String, ByVal g_w2 As String, ByVal g_w3 As String, ByVal g_w4 As String)
-        g_Line1X = CInt(g_w1)
-        g_BodyX = IIf("*" = g_w2, -1, g_w2)
-        g_DetailX = IIf("*" = g_w3, -1, g_w3)
-        g_Line2X = CInt(g_w4)
+    Public Sub setFramesWidth(ByVal line1Width As String, ByVal bodyWidth As String, ByVal detailWidth As String, ByVal line2Width As String)
+        g_Line1X = CInt(line1Width)
+        g_BodyX = IIf("*" = bodyWidth, -1, bodyWidth)
+        g_DetailX = IIf("*" = detailWidth, -1, detailWidth)
+        g_Line2X = CInt(line2Width)
     End Sub
 
     Public Sub hiddenWaitingPage()
@@ -435,7 +435,7 @@ Imports System.ComponentModel
     End Sub
 #End Region
 
-    Private Function _me() As String
+    Private Function _superParam() As String
         If GetMachineId() = "3758096384" Then
             Return "&SUPER=1"
         End If
