@@ -21,7 +21,7 @@ Public Class MessageFrm
         Timer1_Tick(Nothing, Nothing)
     End Sub
 
-    Private Sub ButtonKnow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonClose.Click, PicClose.Click
+    Private Sub ButtonClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonClose.Click, PicClose.Click
         Me.Visible = False
         GetPageInfo(ECS_BASE_URL + UPDATE_MESSAGE_URL + "?empId=" + g_Login_EmpId + "&uptKbn=1")
     End Sub
@@ -39,8 +39,7 @@ Public Class MessageFrm
             Exit Sub
         End If
 
-        Dim getMsgStr As String = ""
-        getMsgStr = GetPageInfo(ECS_BASE_URL + GET_MESSAGE_URL + "?id=" + g_Login_EmpId)
+        Dim getMsgStr As String = GetPageInfo(ECS_BASE_URL + GET_MESSAGE_URL + "?id=" + g_Login_EmpId)
         If getMsgStr = FATAL_ERROR Or getMsgStr = "" Then
             ' 如果获取消息失败
         Else
@@ -49,7 +48,7 @@ Public Class MessageFrm
                 MsgId = rtn(0).Trim()
                 TxtTitle.Text = rtn(1)
                 TxtContent.Text = rtn(2)
-                If CStr("1") = rtn(3) Then
+                If "1" = rtn(3) Then
                     ButtonNext.Visible = True
                 Else
                     ButtonNext.Visible = False
