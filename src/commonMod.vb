@@ -249,8 +249,7 @@ Module CommonMod
         Dim httpReq As HttpWebRequest = Nothing
         Dim httpResp As HttpWebResponse = Nothing
 
-        Dim url As String = WebUrl
-        Dim divUrl() As String = url.Split("?")
+        Dim divUrl() As String = WebUrl.Split("?")
         Dim baseUrl As String = divUrl(0)
         Dim reader As StreamReader = Nothing
         Dim respHTML As String
@@ -275,8 +274,7 @@ Module CommonMod
 
             httpResp = httpReq.GetResponse
             reader = New StreamReader(httpResp.GetResponseStream, Encoding.GetEncoding("UTF-8"))
-            Dim respBody As String = reader.ReadToEnd()
-            respHTML = respBody
+            respHTML = reader.ReadToEnd()
 
         Catch ex As Exception
             ' Every failure, including HTTP error statuses that make GetResponse throw, comes back
@@ -300,18 +298,16 @@ Module CommonMod
     Public Function GetPageInfo(ByVal WebUrl As String) As String
         Dim httpReq As HttpWebRequest = Nothing
         Dim httpResp As HttpWebResponse = Nothing
-        Dim url As String = WebUrl
         Dim reader As StreamReader = Nothing
         Dim respHTML As String
 
         Try
-            Dim uri As Uri = New Uri(url)
+            Dim uri As Uri = New Uri(WebUrl)
             httpReq = WebRequest.Create(uri)
             httpReq.Method = "GET"
             httpResp = httpReq.GetResponse
             reader = New StreamReader(httpResp.GetResponseStream, Encoding.GetEncoding("UTF-8"))
-            Dim respBody As String = reader.ReadToEnd()
-            respHTML = respBody
+            respHTML = reader.ReadToEnd()
         Catch ex As Exception
             respHTML = FATAL_ERROR
         Finally
@@ -331,13 +327,12 @@ Module CommonMod
     Public Function GetUrlDataToFile(ByVal WebUrl As String, ByVal filePath As String) As Boolean
         Dim httpReq As HttpWebRequest = Nothing
         Dim httpResp As HttpWebResponse = Nothing
-        Dim url As String = WebUrl
         Dim reader As BinaryReader = Nothing
         Dim fs As FileStream = Nothing
         Dim bw As BinaryWriter = Nothing
 
         Try
-            Dim uri As Uri = New Uri(url)
+            Dim uri As Uri = New Uri(WebUrl)
             httpReq = WebRequest.Create(uri)
             httpReq.Method = "GET"
             httpResp = httpReq.GetResponse
@@ -532,12 +527,11 @@ Module CommonMod
     Public Function GetEcsSetting(ByVal Section As String, ByVal AppName As String, ByVal lpDefault As String) As String
         Dim strRead As String = ""
         Dim nSize As Integer
-        Dim l As Long
 
         ' The buffer is 256 characters, so longer values come back cut to 255.
         strRead = LSet(strRead, 256)
         nSize = Len(strRead)
-        l = GetPrivateProfileString(Section, AppName, lpDefault, strRead, nSize, Application.StartupPath & "/SYS.ini")
+        GetPrivateProfileString(Section, AppName, lpDefault, strRead, nSize, Application.StartupPath & "/SYS.ini")
         ' The API ends the value with a null character. Everything from that null onward is buffer
         ' padding and is dropped.
         Return Left(strRead, InStr(strRead, vbNullChar) - 1)
@@ -557,11 +551,9 @@ Module CommonMod
     ''' <param name="lpDefault">参数值</param>
     ''' <returns>0表失败，否则成功</returns>
     Public Function WriteEcsSetting(ByVal Section As String, ByVal AppName As String, ByVal lpDefault As String) As Long
-        Dim r As Long
         ' Passing Nothing as the value deletes the key, and Nothing as AppName deletes the whole
         ' section.
-        r = WritePrivateProfileString(Section, AppName, lpDefault, Application.StartupPath & "/SYS.ini")
-        Return r
+        Return WritePrivateProfileString(Section, AppName, lpDefault, Application.StartupPath & "/SYS.ini")
     End Function
 
 
